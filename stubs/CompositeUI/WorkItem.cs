@@ -22,7 +22,6 @@ namespace Microsoft.Practices.CompositeUI
         {
             Services = new ServiceCollection(this);
             Items = new ItemCollection(this);
-            Commands = new CommandCollection();
         }
 
         public WorkItem Parent { get; private set; }
@@ -36,12 +35,11 @@ namespace Microsoft.Practices.CompositeUI
 
         public ItemCollection Items { get; private set; }
 
-        private CommandCollection commands;
+        private readonly CommandCollection commands = new CommandCollection();
 
         public CommandCollection Commands
         {
-            get { return Parent == null ? commands : RootWorkItem.Commands; }
-            private set { commands = value; }
+            get { return RootWorkItem.commands; }
         }
 
         internal Topic GetTopic(string name)
