@@ -7,6 +7,8 @@ using System;
 using System.Windows.Forms;
 using Microsoft.Practices.CompositeUI;
 using Microsoft.Practices.CompositeUI.Services;
+using Microsoft.Practices.CompositeUI.EventBroker;
+using Microsoft.Practices.CompositeUI.Utility;
 using Microsoft.Practices.CompositeUI.SmartParts;
 using Desktop.ServiceAgents;
 using Microsoft.Practices.SmartClient.UI;
@@ -37,12 +39,18 @@ namespace Desktop.Themes {
         }
 
         void customerAgentService_GetCustomerQueueCompleted(object sender, Desktop.ServiceAgents.CustomerProxy.GetCustomerQueueCompletedEventArgs e) {
-            throw new Exception("The method or operation is not implemented.");
+            if (CustomerQueueReceived != null) CustomerQueueReceived(this, new DataEventArgs<Desktop.ServiceAgents.CustomerProxy.Customer[]>(e.Result));
         }
 
         void customerAgentService_GetCustomerAccountsCompleted(object sender, Desktop.ServiceAgents.CustomerProxy.GetCustomerAccountsCompletedEventArgs e) {
-            throw new Exception("The method or operation is not implemented.");
+            if (CustomerAccountsReceived != null) CustomerAccountsReceived(this, new DataEventArgs<Desktop.ServiceAgents.CustomerProxy.Account[]>(e.Result));
         }
+
+        [EventPublication("CustomerQueueReceived", PublicationScope.Global)]
+        public event EventHandler<DataEventArgs<Desktop.ServiceAgents.CustomerProxy.Customer[]>> CustomerQueueReceived;
+
+        [EventPublication("CustomerAccountsReceived", PublicationScope.Global)]
+        public event EventHandler<DataEventArgs<Desktop.ServiceAgents.CustomerProxy.Account[]>> CustomerAccountsReceived;
         
     }
 }

@@ -10,7 +10,6 @@ using Microsoft.Practices.CompositeUI.Commands;
 using Microsoft.Practices.CompositeUI.EventBroker;
 using Microsoft.Practices.SmartClient.UI;
 using System.Windows.Forms;
-using Microsoft.Practices.SmartClient.Services.Information;
 using Microsoft.Practices.SmartClient.Services.Context;
 using Microsoft.Practices.CompositeUI.Utility;
 using Microsoft.Practices.CompositeUI;

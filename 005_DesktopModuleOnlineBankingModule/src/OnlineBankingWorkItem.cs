@@ -13,7 +13,6 @@ using Microsoft.Practices.CompositeUI.SmartParts;
 using Microsoft.Practices.CompositeUI.Utility;
 using Microsoft.Practices.SmartClient.UI;
 using Microsoft.Practices.SmartClient.Services.Context;
-using Microsoft.Practices.SmartClient.Services.Security;
 using Desktop.Module.OnlineBankingModule.WorkItems;
 using Desktop.Common;
 using Desktop.Common.Configuration;

@@ -11,7 +11,6 @@ using Microsoft.Practices.CompositeUI;
 using Microsoft.Practices.CompositeUI.SmartParts;
 using Microsoft.Practices.SmartClient.UI;
 using Microsoft.Practices.SmartClient.UI.Themes;
-using IDF.Controls;
 
 namespace Desktop.Themes.TabbedTheme {
     [SmartPart]

@@ -6,18 +6,14 @@
 using System;
 using System.Windows.Forms;
 using Microsoft.Practices.CompositeUI;
-using Microsoft.Practices.CompositeUI.Events;
 using Microsoft.Practices.CompositeUI.SmartParts;
 using Microsoft.Practices.CompositeUI.Utility;
 using Microsoft.Practices.CompositeUI.WinForms;
-using Microsoft.Practices.CompositeUI.Configuration;
 using Microsoft.Practices.SmartClient.Services;
 using Microsoft.Practices.SmartClient.Services.Context;
 using Microsoft.Practices.SmartClient.UI;
-using Microsoft.Practices.SmartClient.UI.Composition;
 using Microsoft.Practices.SmartClient.UI.Themes;
 using Desktop.Common;
-using IDF.ControlsHide;
 namespace Desktop.Themes.TabbedTheme
 {
     [SmartPart()]
