@@ -177,7 +177,24 @@ namespace Microsoft.Practices.SmartClient.UI.Design
 
 namespace Microsoft.Practices.SmartClient.Web
 {
+    /// <summary>
+    /// Url reports the address last asked for until the browser engine reports its own, as
+    /// where no engine is installed.
+    /// </summary>
     public class WebView : WebBrowser
     {
+        private Uri requested;
+
+        public new void Navigate(Uri url)
+        {
+            requested = url;
+            base.Navigate(url);
+        }
+
+        public new Uri Url
+        {
+            get { return base.Url ?? requested; }
+            set { requested = value; base.Url = value; }
+        }
     }
 }
