@@ -32,34 +32,29 @@ namespace Desktop.ServiceAgents.CustomerProxy
 
     public delegate void GetCustomerAccountsCompletedEventHandler(object sender, GetCustomerAccountsCompletedEventArgs e);
 
-    public class GetCustomerQueueCompletedEventArgs : AsyncCompletedEventArgs
+    public class ResultCompletedEventArgs<T> : AsyncCompletedEventArgs
     {
-        private readonly Customer[] result;
+        private readonly T result;
 
-        public GetCustomerQueueCompletedEventArgs(Customer[] result, Exception error) : base(error, false, null)
+        public ResultCompletedEventArgs(T result, Exception error) : base(error, false, null)
         {
             this.result = result;
         }
 
-        public Customer[] Result
+        public T Result
         {
             get { RaiseExceptionIfNecessary(); return result; }
         }
     }
 
-    public class GetCustomerAccountsCompletedEventArgs : AsyncCompletedEventArgs
+    public class GetCustomerQueueCompletedEventArgs : ResultCompletedEventArgs<Customer[]>
     {
-        private readonly Account[] result;
+        public GetCustomerQueueCompletedEventArgs(Customer[] result, Exception error) : base(result, error) { }
+    }
 
-        public GetCustomerAccountsCompletedEventArgs(Account[] result, Exception error) : base(error, false, null)
-        {
-            this.result = result;
-        }
-
-        public Account[] Result
-        {
-            get { RaiseExceptionIfNecessary(); return result; }
-        }
+    public class GetCustomerAccountsCompletedEventArgs : ResultCompletedEventArgs<Account[]>
+    {
+        public GetCustomerAccountsCompletedEventArgs(Account[] result, Exception error) : base(result, error) { }
     }
 
     public class CustomerService
