@@ -1,6 +1,5 @@
--- Tables for Mono's SQLite membership, role and profile providers; the tests create them once.
+-- Tables for Mono's SQLite membership and role providers and the profile stand-in; the tests create them once.
 CREATE TABLE IF NOT EXISTS Users (pId CHAR(36) PRIMARY KEY, Username VARCHAR(255) NOT NULL, ApplicationName VARCHAR(255) NOT NULL, Email VARCHAR(128), Comment VARCHAR(128), Password VARCHAR(255) NOT NULL, PasswordQuestion VARCHAR(255), PasswordAnswer VARCHAR(255), IsApproved BOOLEAN, LastActivityDate DATETIME, LastLoginDate DATETIME, LastPasswordChangedDate DATETIME, CreationDate DATETIME, IsLockedOut BOOLEAN, LastLockedOutDate DATETIME, FailedPasswordAttemptCount INTEGER, FailedPasswordAttemptWindowStart DATETIME, FailedPasswordAnswerAttemptCount INTEGER, FailedPasswordAnswerAttemptWindowStart DATETIME);
 CREATE TABLE IF NOT EXISTS Roles (Rolename VARCHAR(255) NOT NULL, ApplicationName VARCHAR(255) NOT NULL);
 CREATE TABLE IF NOT EXISTS UsersInRoles (Username VARCHAR(255) NOT NULL, Rolename VARCHAR(255) NOT NULL, ApplicationName VARCHAR(255) NOT NULL);
-CREATE TABLE IF NOT EXISTS Profiles (pId CHAR(36) PRIMARY KEY, Username VARCHAR(255) NOT NULL, ApplicationName VARCHAR(255) NOT NULL, IsAnonymous BOOLEAN, LastActivityDate DATETIME, LastUpdatedDate DATETIME);
-CREATE TABLE IF NOT EXISTS ProfileData (pId CHAR(36) PRIMARY KEY, Profile CHAR(36) NOT NULL, Name VARCHAR(255) NOT NULL, ValueString TEXT, ValueBinary BLOB);
+CREATE TABLE IF NOT EXISTS ProfileData (Username VARCHAR(255) NOT NULL, ApplicationName VARCHAR(255) NOT NULL, Name VARCHAR(255) NOT NULL, Value TEXT, PRIMARY KEY (Username, ApplicationName, Name));

@@ -100,6 +100,9 @@ namespace SmartClient.Services.Tests
 			// Disposing the work item releases the services added to it during setup.
 			workitem.Dispose();
 			workitem = null;
+			Roles.RemoveUserFromRole(TestUser, TestRole);
+			Roles.DeleteRole(TestRole);
+			Membership.DeleteUser(TestUser);
 		}
 
 		
