@@ -8,6 +8,7 @@ using System.Security.Principal;
 using System.Threading;
 using System.Web.Profile;
 using Microsoft.Practices.CompositeUI;
+using Microsoft.Practices.CompositeUI.EventBroker;
 using Microsoft.Practices.CompositeUI.Utility;
 
 namespace Microsoft.Practices.SmartClient.Services.Context
@@ -44,6 +45,15 @@ namespace Microsoft.Practices.SmartClient.Services.Context
         public IList<TargetContext> TargetContexts
         {
             get { return targetContexts; }
+        }
+
+        /// <summary>
+        /// Each target context published for the shell becomes the last registered one.
+        /// </summary>
+        [EventSubscription("TargetContextChange")]
+        public void OnTargetContextChange(object sender, DataEventArgs<TargetContext> e)
+        {
+            targetContexts.Add(e.Data);
         }
 
         public IList<ApplicationContext> ApplicationContexts

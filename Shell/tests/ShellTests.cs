@@ -1,9 +1,8 @@
 using System;
+using System.Collections.Generic;
 using System.Reflection;
 using System.Windows.Forms;
 using Microsoft.Practices.CompositeUI;
-using Microsoft.Practices.CompositeUI.EventBroker;
-using Microsoft.Practices.CompositeUI.Utility;
 using Microsoft.Practices.CompositeUI.WinForms;
 using Microsoft.Practices.SmartClient.Services.Context;
 using Microsoft.VisualStudio.TestTools.UnitTesting;
@@ -14,17 +13,6 @@ using Desktop.Shell;
 [TestClass]
 public class ShellTests
 {
-    public class TargetRecorder
-    {
-        public Target Target;
-
-        [EventSubscription("TargetContextChange")]
-        public void OnTargetContextChange(object sender, DataEventArgs<TargetContext> e)
-        {
-            Target = (Target)e.Data.ContextData;
-        }
-    }
-
     private static ShellForm Open(string theme)
     {
         ShellForm shell = new ShellForm(theme);
@@ -87,14 +75,14 @@ public class ShellTests
     {
         using (ShellForm shell = Open("Tabbed"))
         {
-            TargetRecorder recorder = (TargetRecorder)shell.RootWorkItem.Items.Add(new TargetRecorder());
+            IList<TargetContext> targets = shell.RootWorkItem.Services.Get<IContextService>().TargetContexts;
             Label name = Find<Label>(shell, "lblCustomerName");
             Tick(shell);
             PumpUntil(() => name.Text == "Ann Lee");
             Find<Button>(shell, "txtAcceptCall").PerformClick();
-            PumpUntil(() => recorder.Target != null);
-            Assert.AreEqual(1001, recorder.Target.ID);
-            Assert.AreEqual("Lee", recorder.Target.LastName);
+            PumpUntil(() => targets.Count == 1);
+            Assert.AreEqual(1001, ((Target)targets[0].ContextData).ID);
+            Assert.AreEqual("Lee", targets[0].Name);
         }
     }
 
