@@ -23,7 +23,7 @@ namespace SmartClient.Services.Tests.Mocks
 
 		public void Authenticate()
 		{
-			GenericIdentity identity = new GenericIdentity(PrincipalName, "IdentityType");
+			GenericIdentity identity = new GenericIdentity(PrincipalName, IdentityType);
 
 			// Replace the current thread's principal and identity
 			Thread.CurrentPrincipal = new GenericPrincipal(identity, Roles);
