@@ -6,10 +6,10 @@ namespace Run
     // maintain state
     static Random r = null;
     /// <summary>
-    /// NextGaussian2 and NextGaussian3 share this flag, and each method keeps its spare value in
-    /// its own field.
+    /// NextGaussian2 and NextGaussian3 each keep their own flag and their own spare value.
     /// </summary>
     static bool use_last_result = false;
+    static bool use_last_y2 = false;
     static double z2;
     static double y2;
 
@@ -21,6 +21,7 @@ namespace Run
     {
       r = new Random(2);
       use_last_result = false;
+      use_last_y2 = false;
       z2 = 0;
       y2 = 0;
     }
@@ -61,10 +62,10 @@ namespace Run
     public double NextGaussian3(double mean, double sd)
     {
       double z1;
-      if (use_last_result) // use value from previous call
+      if (use_last_y2) // use value from previous call
       {
         z1 = y2;
-        use_last_result = false;
+        use_last_y2 = false;
       }
       else
       {
@@ -78,7 +79,7 @@ namespace Run
         w = Math.Sqrt((-2.0 * Math.Log(w)) / w);
         z1 = x1 * w;  // Box-Muller pairs x1, x2 
         y2 = x2 * w;  // save ramdom numbers for next call
-        use_last_result = true;
+        use_last_y2 = true;
       }
       return mean + (z1 * sd);
     }

@@ -146,7 +146,7 @@ namespace Run
       Console.WriteLine("\nShuffling list");
       for (int j = 0; j < animals.Length; ++j)
       {
-        int ri = rnd.Next(0, animals.Length - 1);
+        int ri = rnd.Next(j, animals.Length);
         string tmp = animals[ri];
         animals[ri] = animals[j];
         animals[j] = tmp;

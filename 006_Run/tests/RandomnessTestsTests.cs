@@ -37,5 +37,14 @@ namespace RunTests
       Assert.IsTrue(text.TrimEnd().EndsWith("End demos"));
       Assert.AreEqual(-1, input.Peek(), "Main reads the Enter line");
     }
+
+    [TestMethod]
+    public void NextGaussian3AfterNextGaussian2DrawsAFreshValue()
+    {
+      Type gaussian = Type.GetType("Run.Gaussian, Run", true);
+      object gsn = Activator.CreateInstance(gaussian);
+      gaussian.GetMethod("NextGaussian2").Invoke(gsn, new object[] { 0.0, 1.0 });
+      Assert.AreNotEqual(0.0, gaussian.GetMethod("NextGaussian3").Invoke(gsn, new object[] { 0.0, 1.0 }));
+    }
   }
 }
