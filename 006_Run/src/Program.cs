@@ -99,8 +99,8 @@ namespace Run
       // 26100.
       double down = n * n * (n - 1);
       // This is the variance of the run count, so it is passed to Math.Sqrt below.
-      double stdRuns = up / down;
-      double Z = (numberOfRuns - expRuns) / Math.Sqrt(stdRuns);
+      double varRuns = up / down;
+      double Z = (numberOfRuns - expRuns) / Math.Sqrt(varRuns);
       Console.WriteLine("The normalized test statistic is " + Z.ToString("0.000"));
 
       // These are two-sided standard normal cutoffs for 1%, 5% and 10%. They are tested from
