@@ -56,7 +56,7 @@ public class ShellTests
         using (ShellForm shell = Open("Tabbed"))
         {
             Label name = Find<Label>(shell, "lblCustomerName");
-            Button accept = Find<Button>(shell, "txtAcceptCall");
+            Button accept = Find<Button>(shell, "cmdAcceptCall");
             Button next = Find<Button>(shell, "cmdGetNextInQueue");
             Tick(shell);
             PumpUntil(() => name.Text == "Ann Lee");
@@ -79,7 +79,7 @@ public class ShellTests
             Label name = Find<Label>(shell, "lblCustomerName");
             Tick(shell);
             PumpUntil(() => name.Text == "Ann Lee");
-            Find<Button>(shell, "txtAcceptCall").PerformClick();
+            Find<Button>(shell, "cmdAcceptCall").PerformClick();
             PumpUntil(() => targets.Count == 1);
             Assert.AreEqual(1001, ((Target)targets[0].ContextData).ID);
             Assert.AreEqual("Lee", targets[0].Name);

@@ -33,7 +33,7 @@ namespace Desktop.Themes.TabbedTheme
             this.components = new System.ComponentModel.Container();
             this.lblCustomerName = new System.Windows.Forms.Label();
             this.lblIncoming = new System.Windows.Forms.Label();
-            this.txtAcceptCall = new System.Windows.Forms.Button();
+            this.cmdAcceptCall = new System.Windows.Forms.Button();
             this.timer = new System.Windows.Forms.Timer(this.components);
             this.cmdGetNextInQueue = new System.Windows.Forms.Button();
             this.SuspendLayout();
@@ -58,19 +58,19 @@ namespace Desktop.Themes.TabbedTheme
             this.lblIncoming.TabIndex = 2;
             this.lblIncoming.Text = "Next in Queue:";
             // 
-            // txtAcceptCall
+            // cmdAcceptCall
             // 
-            this.txtAcceptCall.Anchor = ((System.Windows.Forms.AnchorStyles)((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Right)));
-            this.txtAcceptCall.AutoSize = true;
-            this.txtAcceptCall.Enabled = false;
-            this.txtAcceptCall.FlatStyle = System.Windows.Forms.FlatStyle.Popup;
-            this.txtAcceptCall.Font = new System.Drawing.Font("Tahoma", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
-            this.txtAcceptCall.ImageAlign = System.Drawing.ContentAlignment.TopCenter;
-            this.txtAcceptCall.Location = new System.Drawing.Point(458, 5);
-            this.txtAcceptCall.Name = "txtAcceptCall";
-            this.txtAcceptCall.Size = new System.Drawing.Size(110, 23);
-            this.txtAcceptCall.TabIndex = 4;
-            this.txtAcceptCall.Text = "Accept";
+            this.cmdAcceptCall.Anchor = ((System.Windows.Forms.AnchorStyles)((System.Windows.Forms.AnchorStyles.Top | System.Windows.Forms.AnchorStyles.Right)));
+            this.cmdAcceptCall.AutoSize = true;
+            this.cmdAcceptCall.Enabled = false;
+            this.cmdAcceptCall.FlatStyle = System.Windows.Forms.FlatStyle.Popup;
+            this.cmdAcceptCall.Font = new System.Drawing.Font("Tahoma", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.cmdAcceptCall.ImageAlign = System.Drawing.ContentAlignment.TopCenter;
+            this.cmdAcceptCall.Location = new System.Drawing.Point(458, 5);
+            this.cmdAcceptCall.Name = "cmdAcceptCall";
+            this.cmdAcceptCall.Size = new System.Drawing.Size(110, 23);
+            this.cmdAcceptCall.TabIndex = 4;
+            this.cmdAcceptCall.Text = "Accept";
             // 
             // timer
             // 
@@ -97,7 +97,7 @@ namespace Desktop.Themes.TabbedTheme
             this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
             this.BackColor = System.Drawing.SystemColors.ButtonFace;
             this.Controls.Add(this.cmdGetNextInQueue);
-            this.Controls.Add(this.txtAcceptCall);
+            this.Controls.Add(this.cmdAcceptCall);
             this.Controls.Add(this.lblCustomerName);
             this.Controls.Add(this.lblIncoming);
             this.Name = "QueueView";
@@ -111,7 +111,7 @@ namespace Desktop.Themes.TabbedTheme
 
         private System.Windows.Forms.Label lblCustomerName;
         private System.Windows.Forms.Label lblIncoming;
-        private System.Windows.Forms.Button txtAcceptCall;
+        private System.Windows.Forms.Button cmdAcceptCall;
         private System.Windows.Forms.Timer timer;
         private System.Windows.Forms.Button cmdGetNextInQueue;
     }

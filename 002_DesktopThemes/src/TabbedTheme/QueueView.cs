@@ -40,8 +40,8 @@ namespace Desktop.Themes.TabbedTheme {
 
         public event EventHandler Accept
         {
-            add { txtAcceptCall.Click += value; }
-            remove { txtAcceptCall.Click -= value; }
+            add { cmdAcceptCall.Click += value; }
+            remove { cmdAcceptCall.Click -= value; }
         }
 
         public event EventHandler Next
@@ -59,7 +59,7 @@ namespace Desktop.Themes.TabbedTheme {
         }
 
         public bool EnableAcceptCall {
-            set { txtAcceptCall.Enabled = value; }
+            set { cmdAcceptCall.Enabled = value; }
         }
 
         public bool EnableNext
