@@ -58,15 +58,15 @@ namespace Desktop.Module.OnlineBankingModule
         {
             try
             {
-                Target currentClaimsTarget = null;
+                Target currentTarget = null;
                 // Keeps only the last registered context; with none, null is passed on and a blank
                 // target is used.
                 foreach (TargetContext targetContext in contextService.TargetContexts)
                 {
-                    currentClaimsTarget = (Target)targetContext.ContextData;
+                    currentTarget = (Target)targetContext.ContextData;
                 }
                 
-                DisplayOnlineBankingApplication(currentClaimsTarget);
+                DisplayOnlineBankingApplication(currentTarget);
             }
             catch (Exception ex)
             {
@@ -126,10 +126,8 @@ namespace Desktop.Module.OnlineBankingModule
         [EventSubscription("TargetContextChange")]
         public void OnTargetContextChange(object sender, DataEventArgs<TargetContext> e)
         {
-            Target target = null;
             // ContextData must be a Target or null; any other type makes the cast throw.
-            target = (Target)e.Data.ContextData;
-            lastTarget = target;
+            lastTarget = (Target)e.Data.ContextData;
         }
 
         
